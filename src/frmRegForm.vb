@@ -1,0 +1,3 @@
+Public Class frmRegForm
+
+End Class
