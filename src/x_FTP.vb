@@ -9,7 +9,7 @@ Imports System.Reflection
 Module x_FTP
     Public FTPuser As String = "FTP_USER_PLACEHOLDER"
     Public FTPpass As String = "FTP_PASSWORD_PLACEHOLDER"
-    Public FTPserver As String = "ftp://203.0.113.10/usb1_1/"
+    Public FTPserver As String = My.Settings.FTPserver
 
     Public LocalFile As String = ""
     Public UploadFolder As String

@@ -2,7 +2,7 @@ Imports MySql.Data.MySqlClient
 
 Module x_MySQLn
     Public conn As MySqlConnection
-    Public connString As String = "Server=scimitar.blueboard.cz ;Database=20182_trezor;Uid=<db-user>;Pwd=<db-password>;"
+    Public connString As String = My.Settings.connString
 
 
     Public SUCCESS As String = "SUCCESS"
@@ -11,7 +11,7 @@ Module x_MySQLn
     ''' <summary>
     ''' Each call opens and closes its own connection, and the shared conn is Nothing afterwards.
     ''' </summary>
-    Public Function executeSQL(ByVal sSql As String, ByRef sResult As String) As DataTable
+    Public Function executeSQL(ByVal sSql As String, ByRef sResult As String, ParamArray parametry() As Object) As DataTable
         '*************************************************************************************/
         'Metoda pro provedeni vybiraciho SQL dotazu.
         '--------------------------------------------
@@ -28,6 +28,7 @@ Module x_MySQLn
             Dim cmd As MySqlCommand = New MySqlCommand()
             cmd.CommandText = sSql
             cmd.Connection = conn
+            For i = 0 To UBound(parametry) : cmd.Parameters.AddWithValue("@p" & i, parametry(i)) : Next
             adapter.SelectCommand = cmd
             adapter.Fill(dTable)
             conn.Close()
@@ -49,7 +50,7 @@ Module x_MySQLn
         Return dTable
     End Function
 
-    Public Function executeDMLSQL(ByVal sSql As String, ByRef sResult As String) As Integer
+    Public Function executeDMLSQL(ByVal sSql As String, ByRef sResult As String, ParamArray parametry() As Object) As Integer
         '*************************************************************************************/
         'Metoda pro provedeni DML (INSERT, UPDATE, DELETE) SQL dotazu.
         'Funkce vraci pocet updatovanych radek
@@ -67,6 +68,7 @@ Module x_MySQLn
             Dim cmd As MySqlCommand = New MySqlCommand()
             cmd.CommandText = sSql
             cmd.Connection = conn
+            For i = 0 To UBound(parametry) : cmd.Parameters.AddWithValue("@p" & i, parametry(i)) : Next
             ' On failure 0 is returned, the same as when no rows matched. Only sResult tells the
             ' two apart.
             iAffected = cmd.ExecuteNonQuery()
@@ -161,7 +163,7 @@ Module x_MySQLn
             ' Port 587 together with EnableSsl upgrades the connection through STARTTLS.
             smtp.Port = 587
             smtp.EnableSsl = True
-            smtp.Host = "smtp.blueboard.cz"
+            smtp.Host = My.Settings.SMTPserver
 
             smtp.Send(mail)
             Return True

@@ -42,6 +42,33 @@ Namespace My
                 Return defaultInstance
             End Get
         End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("ftp://203.0.113.10/usb1_1/")>  _
+        Public ReadOnly Property FTPserver() As String
+            Get
+                Return CType(Me("FTPserver"),String)
+            End Get
+        End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("Server=scimitar.blueboard.cz ;Database=20182_trezor;Uid=<db-user>;Pwd=<db-password>;")>  _
+        Public ReadOnly Property connString() As String
+            Get
+                Return CType(Me("connString"),String)
+            End Get
+        End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("smtp.blueboard.cz")>  _
+        Public ReadOnly Property SMTPserver() As String
+            Get
+                Return CType(Me("SMTPserver"),String)
+            End Get
+        End Property
     End Class
 End Namespace
 

@@ -1,0 +1,38 @@
+Public Class AktualizaceTests
+    Inherits TestNaServerech
+
+    Private Sub NastavVerzi(verze As String)
+        Dim soubor As String = IO.Path.GetTempFileName()
+        IO.File.WriteAllText(soubor, verze)
+        UploadFile(soubor, "num.ver", FTPserver & "data/")
+    End Sub
+
+    ' Update check: a newer num.ver asks, and OK downloads the installer into the Desktop folder with progress.
+    <Fact>
+    Sub NovejsiVerzeStahneInstalator()
+        Dim cil As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Desktop), "CaldarioTrezorSetup.exe")
+        IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(cil))
+        IO.File.Delete(cil)
+        NovyUcet(aktivni:=True)
+        NastavVerzi("1.0.0.1")
+        Odpovidej()
+        Dim okno = PrihlaseniTests.Prihlaseni()
+        NastavVerzi("1.0.0.0")
+        Assert.Equal({"Používáte neaktuální verzi programu. Chcete stáhnout novou verzi?"}, Dialogy)
+        Assert.True(New IO.FileInfo(cil).Length > 0)
+        Assert.Equal(New IO.FileInfo(cil).Length, Hlavni().PB1.Value)
+        okno.Close()
+    End Sub
+
+    <Fact>
+    Sub NedostupnyServerVypneTlacitka()
+        Dim server As String = FTPserver
+        FTPserver = "ftp://127.0.0.1:1/usb1_1/"
+        Odpovidej()
+        Dim okno = PrihlaseniTests.Prihlaseni()
+        FTPserver = server
+        Assert.Equal({"Server není dostupný"}, Dialogy)
+        Assert.False(okno.btLog.Enabled Or okno.btObnova.Enabled Or okno.btReg.Enabled)
+        okno.Close()
+    End Sub
+End Class

@@ -1,0 +1,74 @@
+Public Class PrihlaseniTests
+    Inherits TestNaServerech
+    Private Shared ReadOnly Zelena As Color = Color.FromArgb(24, 188, 156)
+
+    Friend Shared Function Prihlaseni() As frmLoginForm
+        Dim okno As New frmLoginForm
+        okno.Show()
+        Application.DoEvents()
+        Return okno
+    End Function
+
+    ' Sign in: an active account opens the main window with the user's name and remembers the email.
+    <Fact>
+    Sub AktivniUcetSePrihlasi()
+        NovyUcet(aktivni:=True)
+        Odpovidej()
+        Dim okno = Prihlaseni()
+        Assert.Equal(Zelena, okno.SS1.BackColor)
+        okno.txtEmail.Text = Email
+        okno.txtHeslo.Text = Heslo
+        okno.btLog.PerformClick()
+        Assert.Empty(Dialogy)
+        Assert.True(okno.IsDisposed)
+        Assert.True(Hlavni().Visible)
+        Assert.Equal("Jan Novák", Hlavni().txtUzivatel.Text)
+        Assert.Equal(Email, GetSetting("Caldario", "Trezor", "email", ""))
+        Hlavni().Close()
+    End Sub
+
+    <Fact>
+    Sub SpatneUdajeANeaktivniUcetNeprihlasi()
+        NovyUcet(aktivni:=False)
+        Dim okno = Prihlaseni()
+        For Each udaje In {({"jiny@trezor.test", Heslo}), ({Email, "jine-heslo"})}
+            Odpovidej()
+            okno.txtEmail.Text = udaje(0)
+            okno.txtHeslo.Text = udaje(1)
+            okno.btLog.PerformClick()
+            Assert.Equal({"Přihlašovací údaje nejsou v pořádku!"}, Dialogy)
+            Assert.Equal("", okno.txtHeslo.Text)
+        Next
+        Odpovidej()
+        okno.txtEmail.Text = Email
+        okno.txtHeslo.Text = Heslo
+        okno.btLog.PerformClick()
+        Assert.Equal({"Váš účet není aktivní"}, Dialogy)
+        Assert.False(okno.IsDisposed)
+        okno.Close()
+    End Sub
+
+    <Fact>
+    Sub NeznamyUcetZustaneCerveny()
+        For Each ID In {"", "T-neni-na-serveru"}
+            SaveSetting("Caldario", "Trezor", "UserID", ID)
+            Dim okno = Prihlaseni()
+            Assert.NotEqual(Zelena, okno.SS1.BackColor)
+            Assert.False(okno.btLog.Enabled)
+            Assert.True(okno.btObnova.Visible)
+            okno.Close()
+        Next
+    End Sub
+
+    ' Account restore: an ID under 10 characters changes nothing.
+    <Fact>
+    Sub KratkeIDObnovuNezmeni()
+        SaveSetting("Caldario", "Trezor", "UserID", "")
+        Dim okno = Prihlaseni()
+        Odpovidej("123456789")
+        okno.btObnova.PerformClick()
+        Assert.Contains("Zadejte ID uživatele pro obnovu, který jste obdrželi od tech. podpory", Dialogy)
+        Assert.Equal("", GetSetting("Caldario", "Trezor", "UserID", ""))
+        okno.Close()
+    End Sub
+End Class
