@@ -133,6 +133,7 @@ Partial Class frmHlavniNew
         Me.Vybrat.FalseValue = 0
         Me.Vybrat.HeaderText = "Vybrat"
         Me.Vybrat.Name = "Vybrat"
+        Me.Vybrat.ReadOnly = True
         Me.Vybrat.TrueValue = 1
         Me.Vybrat.Width = 60
         '

@@ -24,14 +24,14 @@ Module x_Funkce_NEW
 
         ' Depth is the difference in path segment counts. For C:\Data (2 segments), the row
         ' C:\Data\A\B (4) gets depth 2 and a direct child gets 1.
-        Dim ColC As Integer = Split(SelFol.SelectedPath, "\").Count
+        Dim ColC As Integer = Split(SelFol.SelectedPath, IO.Path.DirectorySeparatorChar).Count
 
         DaTGV.Tag = OFC(1)
         For BRD = 2 To OFC.Length - 1
             Dim OFDI As New IO.DirectoryInfo(OFC(BRD))
             Dim FSZ = AllFilesSize(OFC(BRD))
             Dim SSZ As String = SizeReduktion(FSZ)
-            Dim FFO As String() = Split(OFC(BRD), "\")
+            Dim FFO As String() = Split(OFC(BRD), IO.Path.DirectorySeparatorChar)
             DaTGV.Rows.Add(FFO.Length - ColC, FFO(FFO.Length - 1), SSZ, OFDI.GetFiles.Length, 1)
             With DaTGV.Rows(DaTGV.Rows.Count - 1)
                 .Tag = OFC(BRD)
@@ -65,10 +65,10 @@ Module x_Funkce_NEW
         'Nenalezena žádná složka
         If DaTGV.Rows.Count = 0 Then
             'pokud je v cestě lomítko, strpít od něj a pokračovat dál procházení
-            Dim adrexp As String() = Split(DaTGV.Tag, "\")
+            Dim adrexp As String() = Split(DaTGV.Tag, IO.Path.DirectorySeparatorChar)
             ' With no subfolders, the last path segment is cut off and the search reruns one level
             ' up without showing the dialog.
-            frmHlavniNew.FBD1.SelectedPath = Replace(DaTGV.Tag, "\" & adrexp(adrexp.Count - 1), "", 1, -1)
+            frmHlavniNew.FBD1.SelectedPath = Replace(DaTGV.Tag, IO.Path.DirectorySeparatorChar & adrexp(adrexp.Count - 1), "", 1, -1)
             NajitSouboryNEW("AA", DaTGV)
         End If
 
