@@ -40,6 +40,11 @@ Partial Class frmHlavniNew
         Me.DGV2 = New System.Windows.Forms.DataGridView()
         Me.Obrazek = New System.Windows.Forms.DataGridViewImageColumn()
         Me.Soubor = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.btSmazatSoubor = New System.Windows.Forms.Button()
+        Me.btSmazatSlozku = New System.Windows.Forms.Button()
+        Me.btZmenitHeslo = New System.Windows.Forms.Button()
+        Me.btOProgramu = New System.Windows.Forms.Button()
+        Me.lstTrezor = New System.Windows.Forms.ListBox()
         Me.PB1 = New EasyProgressBar.EasyProgressBar()
         Me.Label4 = New System.Windows.Forms.Label()
         CType(Me.DGV, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -193,11 +198,11 @@ Partial Class frmHlavniNew
         Me.DGV2.AllowUserToDeleteRows = False
         Me.DGV2.BackgroundColor = System.Drawing.Color.Silver
         Me.DGV2.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.Obrazek, Me.Soubor})
-        Me.DGV2.Location = New System.Drawing.Point(540, 72)
+        Me.DGV2.Location = New System.Drawing.Point(540, 172)
         Me.DGV2.Name = "DGV2"
         Me.DGV2.ReadOnly = True
         Me.DGV2.RowHeadersVisible = False
-        Me.DGV2.Size = New System.Drawing.Size(332, 400)
+        Me.DGV2.Size = New System.Drawing.Size(332, 300)
         Me.DGV2.TabIndex = 9
         '
         'Obrazek
@@ -211,6 +216,70 @@ Partial Class frmHlavniNew
         Me.Soubor.HeaderText = "Soubor"
         Me.Soubor.Name = "Soubor"
         Me.Soubor.Width = 280
+        '
+        'btSmazatSoubor
+        '
+        Me.btSmazatSoubor.BackColor = System.Drawing.Color.FromArgb(CType(CType(51, Byte), Integer), CType(CType(51, Byte), Integer), CType(CType(102, Byte), Integer))
+        Me.btSmazatSoubor.Enabled = False
+        Me.btSmazatSoubor.FlatAppearance.BorderSize = 0
+        Me.btSmazatSoubor.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.btSmazatSoubor.ForeColor = System.Drawing.Color.White
+        Me.btSmazatSoubor.Location = New System.Drawing.Point(540, 478)
+        Me.btSmazatSoubor.Name = "btSmazatSoubor"
+        Me.btSmazatSoubor.Size = New System.Drawing.Size(130, 25)
+        Me.btSmazatSoubor.TabIndex = 13
+        Me.btSmazatSoubor.Text = "Smazat soubor"
+        Me.btSmazatSoubor.UseVisualStyleBackColor = False
+        '
+        'btSmazatSlozku
+        '
+        Me.btSmazatSlozku.BackColor = System.Drawing.Color.FromArgb(CType(CType(51, Byte), Integer), CType(CType(51, Byte), Integer), CType(CType(102, Byte), Integer))
+        Me.btSmazatSlozku.Enabled = False
+        Me.btSmazatSlozku.FlatAppearance.BorderSize = 0
+        Me.btSmazatSlozku.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.btSmazatSlozku.ForeColor = System.Drawing.Color.White
+        Me.btSmazatSlozku.Location = New System.Drawing.Point(680, 478)
+        Me.btSmazatSlozku.Name = "btSmazatSlozku"
+        Me.btSmazatSlozku.Size = New System.Drawing.Size(130, 25)
+        Me.btSmazatSlozku.TabIndex = 14
+        Me.btSmazatSlozku.Text = "Smazat složku"
+        Me.btSmazatSlozku.UseVisualStyleBackColor = False
+        '
+        'btZmenitHeslo
+        '
+        Me.btZmenitHeslo.BackColor = System.Drawing.Color.FromArgb(CType(CType(51, Byte), Integer), CType(CType(51, Byte), Integer), CType(CType(102, Byte), Integer))
+        Me.btZmenitHeslo.Enabled = False
+        Me.btZmenitHeslo.FlatAppearance.BorderSize = 0
+        Me.btZmenitHeslo.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.btZmenitHeslo.ForeColor = System.Drawing.Color.White
+        Me.btZmenitHeslo.Location = New System.Drawing.Point(622, 9)
+        Me.btZmenitHeslo.Name = "btZmenitHeslo"
+        Me.btZmenitHeslo.Size = New System.Drawing.Size(130, 25)
+        Me.btZmenitHeslo.TabIndex = 15
+        Me.btZmenitHeslo.Text = "Změnit heslo"
+        Me.btZmenitHeslo.UseVisualStyleBackColor = False
+        '
+        'btOProgramu
+        '
+        Me.btOProgramu.BackColor = System.Drawing.Color.FromArgb(CType(CType(51, Byte), Integer), CType(CType(51, Byte), Integer), CType(CType(102, Byte), Integer))
+        Me.btOProgramu.Enabled = False
+        Me.btOProgramu.FlatAppearance.BorderSize = 0
+        Me.btOProgramu.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.btOProgramu.ForeColor = System.Drawing.Color.White
+        Me.btOProgramu.Location = New System.Drawing.Point(762, 9)
+        Me.btOProgramu.Name = "btOProgramu"
+        Me.btOProgramu.Size = New System.Drawing.Size(110, 25)
+        Me.btOProgramu.TabIndex = 16
+        Me.btOProgramu.Text = "O programu"
+        Me.btOProgramu.UseVisualStyleBackColor = False
+        '
+        'lstTrezor
+        '
+        Me.lstTrezor.BackColor = System.Drawing.Color.Silver
+        Me.lstTrezor.Location = New System.Drawing.Point(540, 72)
+        Me.lstTrezor.Name = "lstTrezor"
+        Me.lstTrezor.Size = New System.Drawing.Size(332, 95)
+        Me.lstTrezor.TabIndex = 12
         '
         'PB1
         '
@@ -233,6 +302,11 @@ Partial Class frmHlavniNew
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(24, Byte), Integer), CType(CType(188, Byte), Integer), CType(CType(156, Byte), Integer))
         Me.ClientSize = New System.Drawing.Size(884, 566)
+        Me.Controls.Add(Me.lstTrezor)
+        Me.Controls.Add(Me.btSmazatSoubor)
+        Me.Controls.Add(Me.btSmazatSlozku)
+        Me.Controls.Add(Me.btZmenitHeslo)
+        Me.Controls.Add(Me.btOProgramu)
         Me.Controls.Add(Me.Label4)
         Me.Controls.Add(Me.PB1)
         Me.Controls.Add(Me.DGV2)
@@ -274,4 +348,9 @@ Partial Class frmHlavniNew
     Friend WithEvents Soubor As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents PB1 As EasyProgressBar.EasyProgressBar
     Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents lstTrezor As System.Windows.Forms.ListBox
+    Friend WithEvents btSmazatSoubor As System.Windows.Forms.Button
+    Friend WithEvents btSmazatSlozku As System.Windows.Forms.Button
+    Friend WithEvents btZmenitHeslo As System.Windows.Forms.Button
+    Friend WithEvents btOProgramu As System.Windows.Forms.Button
 End Class

@@ -48,5 +48,48 @@ Public Class frmHlavniNew
         Next
         Label4.Text = ""
         txtStav.Text = "Zašifrováno a odesláno " & odeslano & " z " & PB1.Maximum & " souborů"
+        NactiTrezor()
+    End Sub
+
+    ' Složky trezoru uživatele na FTP serveru.
+    Sub NactiTrezor() Handles Me.Shown
+        FTPFOLDERS.Clear()
+        FTPGetAllFolders(SmlouvaID)
+        lstTrezor.Items.Clear()
+        For Each cesta In FTPFOLDERS
+            lstTrezor.Items.Add(cesta)
+        Next
+        DGV2.Rows.Clear()
+    End Sub
+
+    Private Sub lstTrezor_SelectedIndexChanged(sender As Object, e As EventArgs) Handles lstTrezor.SelectedIndexChanged
+        DGV2.Rows.Clear()
+        If lstTrezor.SelectedItem Is Nothing Then Exit Sub
+        For Each nazev In FTPreader(lstTrezor.SelectedItem)
+            DGV2.Rows(DGV2.Rows.Add(My.Resources.lock, nazev)).Tag = lstTrezor.SelectedItem & "/" & nazev
+        Next
+    End Sub
+
+    Private Sub btSmazatSoubor_Click(sender As Object, e As EventArgs) Handles btSmazatSoubor.Click
+        If DGV2.CurrentRow Is Nothing Then Exit Sub
+        If MsgBox("Opravdu smazat soubor " & DGV2.CurrentRow.Cells(1).Value & "?", vbOKCancel + vbQuestion) = vbOK Then
+            FTpFileDelete(DGV2.CurrentRow.Tag, DGV2.CurrentRow.Index)
+        End If
+    End Sub
+
+    Private Sub btSmazatSlozku_Click(sender As Object, e As EventArgs) Handles btSmazatSlozku.Click
+        If lstTrezor.SelectedItem Is Nothing Then Exit Sub
+        If MsgBox("Opravdu smazat složku " & lstTrezor.SelectedItem & " i s jejími soubory?", vbOKCancel + vbQuestion) = vbOK Then
+            FtpFolderDelete(FTPserver & lstTrezor.SelectedItem)
+            NactiTrezor()
+        End If
+    End Sub
+
+    Private Sub btZmenitHeslo_Click(sender As Object, e As EventArgs) Handles btZmenitHeslo.Click
+        ZmenitHesloAplikace(InputBox("Zadejte současné heslo"), InputBox("Zadejte nové heslo"), InputBox("Zadejte znovu nové heslo"))
+    End Sub
+
+    Private Sub btOProgramu_Click(sender As Object, e As EventArgs) Handles btOProgramu.Click
+        AboutBox1.ShowDialog()
     End Sub
 End Class

@@ -13,6 +13,15 @@ Module Pomocnik
         Return Global.Daldelin.My.MyProject.Forms.frmHlavniNew
     End Function
 
+    ' Hlavní okno, jak ho ukáže přihlášení: se všemi prvky povolenými.
+    Sub UkazHlavni()
+        For Each prvek As Control In Hlavni().Controls
+            prvek.Enabled = True
+        Next
+        Hlavni().Show()
+        Application.DoEvents()
+    End Sub
+
     ' Odpovídá na další dialogy (MsgBox, InputBox): do InputBoxu vepíše další z odpovědí, každý potvrdí
     ' tlačítkem OK a jejich texty zapíše do Dialogy.
     Sub Odpovidej(ParamArray texty() As String)
@@ -24,15 +33,20 @@ Module Pomocnik
                                          If Not okno.Modal Then Continue For
                                          Dim zprava = okno.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
                                          If zprava IsNot Nothing Then Dialogy.Add(zprava.GetValue(okno))
-                                         For Each prvek As Control In okno.Controls
-                                             If TypeOf prvek Is Label Then Dialogy.Add(prvek.Text)
-                                             If TypeOf prvek Is TextBox AndAlso Odpovedi.Count > 0 Then prvek.Text = Odpovedi.Dequeue()
-                                         Next
+                                         Vyplnit(okno)
                                          okno.DialogResult = DialogResult.OK
                                          Return
                                      Next
                                  End Sub
         Casovac.Start()
+    End Sub
+
+    Private Sub Vyplnit(rodic As Control)
+        For Each prvek As Control In rodic.Controls
+            If TypeOf prvek Is Label Then Dialogy.Add(prvek.Text)
+            If TypeOf prvek Is TextBox AndAlso Odpovedi.Count > 0 Then prvek.Text = Odpovedi.Dequeue()
+            Vyplnit(prvek)
+        Next
     End Sub
 
     ' Účet tak, jak ho čte přihlášení: klíč v databázi a soubor data/<ID>.usk na FTP serveru; jeho ID
@@ -53,12 +67,15 @@ Module Pomocnik
 End Module
 
 ' Testy proti serverům ze stubs/servers.sh. Mono čte My.Settings z konfigurace spuštěného programu,
-' ne z konfigurace testů (stubs/local.config): její hodnoty se předají My.Settings dřív, než je moduly přečtou.
+' ne z konfigurace testů (stubs/local.config): její hodnoty se předají My.Settings i modulům, které
+' je už mohly přečíst.
 Public MustInherit Class TestNaServerech
     Sub New()
         Dim sekce = CType(Configuration.ConfigurationManager.GetSection("applicationSettings/Daldelin.My.MySettings"), Configuration.ClientSettingsSection)
         For Each nastaveni As Configuration.SettingElement In sekce.Settings
             Global.Daldelin.My.MySettings.Default(nastaveni.Name) = nastaveni.Value.ValueXml.InnerText
         Next
+        FTPserver = Global.Daldelin.My.MySettings.Default.FTPserver
+        connString = Global.Daldelin.My.MySettings.Default.connString
     End Sub
 End Class

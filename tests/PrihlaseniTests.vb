@@ -60,15 +60,19 @@ Public Class PrihlaseniTests
         Next
     End Sub
 
-    ' Account restore: an ID under 10 characters changes nothing.
+    ' Account restore: the ID typed in is saved as UserID; one under 10 characters changes nothing.
     <Fact>
-    Sub KratkeIDObnovuNezmeni()
+    Sub ObnovaUlozeID()
         SaveSetting("Caldario", "Trezor", "UserID", "")
         Dim okno = Prihlaseni()
         Odpovidej("123456789")
         okno.btObnova.PerformClick()
         Assert.Contains("Zadejte ID uživatele pro obnovu, který jste obdrželi od tech. podpory", Dialogy)
         Assert.Equal("", GetSetting("Caldario", "Trezor", "UserID", ""))
+        Odpovidej("T-obnova-12")
+        ' Application.Restart, which follows, is refused in the test host.
+        Assert.Throws(Of NotSupportedException)(Sub() okno.btObnova.PerformClick())
+        Assert.Equal("T-obnova-12", GetSetting("Caldario", "Trezor", "UserID", ""))
         okno.Close()
     End Sub
 End Class
