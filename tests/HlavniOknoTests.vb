@@ -60,10 +60,10 @@ Public Class HlavniOknoTests
         Assert.Equal("Zašifrováno a odesláno 3 z 3 souborů", Hlavni().txtStav.Text)
         Dim ftp As New Net.WebClient With {.Credentials = New Net.NetworkCredential(FTPuser, FTPpass)}
         For Each soubor In {"A/a1.txt", "A/a2.txt", "B/b.txt"}
-            Dim puvodni = IO.File.ReadAllBytes(IO.Path.Combine(koren, If(soubor.StartsWith("B"), "A/" & soubor, soubor)))
+            Dim mistni As String = IO.Path.Combine(koren, If(soubor.StartsWith("B"), "A/" & soubor, soubor))
             Dim sifra = ftp.DownloadData(FTPserver & SmlouvaID & "/" & soubor & "encrypt")
-            Assert.True(sifra.Length >= puvodni.Length + 32)
-            Assert.DoesNotContain(IO.File.ReadAllText(IO.Path.Combine(koren, If(soubor.StartsWith("B"), "A/" & soubor, soubor))), Text.Encoding.Default.GetString(sifra))
+            Assert.True(sifra.Length >= New IO.FileInfo(mistni).Length + 32)
+            Assert.DoesNotContain(IO.File.ReadAllText(mistni), Text.Encoding.Default.GetString(sifra))
         Next
         Assert.Throws(Of Net.WebException)(Function() ftp.DownloadData(FTPserver & SmlouvaID & "/C/c.txtencrypt"))
         Hlavni().Close()
