@@ -63,11 +63,11 @@ Module x_Funkce_NEW
         End With
 
         'Nenalezena žádná složka
-        If DaTGV.Rows.Count = 0 Then
+        If DaTGV.Rows.Count = 0 And InStr(SelFol.SelectedPath, IO.Path.DirectorySeparatorChar) > 0 Then
             'pokud je v cestě lomítko, strpít od něj a pokračovat dál procházení
             Dim adrexp As String() = Split(DaTGV.Tag, IO.Path.DirectorySeparatorChar)
             ' With no subfolders, the last path segment is cut off and the search reruns one level
-            ' up without showing the dialog.
+            ' up without showing the dialog, while the searched path still holds a separator.
             frmHlavniNew.FBD1.SelectedPath = Replace(DaTGV.Tag, IO.Path.DirectorySeparatorChar & adrexp(adrexp.Count - 1), "", 1, -1)
             NajitSouboryNEW("AA", DaTGV)
         End If

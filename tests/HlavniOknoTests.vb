@@ -36,7 +36,7 @@ Public Class HlavniOknoTests
         Hlavni().Close()
     End Sub
 
-    ' A folder with no subfolders is listed from one level up.
+    ' A folder with no subfolders is listed from one level up; an empty path (Cancel) lists nothing.
     <Fact>
     Sub SlozkaBezPodslozekSeVypiseOUrovenVys()
         Dim koren = Strom()
@@ -44,6 +44,9 @@ Public Class HlavniOknoTests
         NajitSouboryNEW("zkouska", Hlavni().DGV)
         Assert.Equal(koren, Hlavni().txtCesta.Text)
         Assert.Equal(3, Hlavni().DGV.Rows.Count)
+        Hlavni().FBD1.SelectedPath = ""
+        NajitSouboryNEW("zkouska", Hlavni().DGV)
+        Assert.Equal(0, Hlavni().DGV.Rows.Count)
     End Sub
 
     ' Encrypt and send: the files of the checked folders, encrypted, in the user's vault; nothing of the others.
