@@ -70,6 +70,7 @@ Module x_Funkce_NEW
             ' up without showing the dialog, while the searched path still holds a separator.
             frmHlavniNew.FBD1.SelectedPath = Replace(DaTGV.Tag, IO.Path.DirectorySeparatorChar & adrexp(adrexp.Count - 1), "", 1, -1)
             NajitSouboryNEW("AA", DaTGV)
+            Exit Sub
         End If
 
         frmHlavniNew.txtStav.Text = "Načteno " & AllRows & " záznamů - " & SizeReduktion(BR)

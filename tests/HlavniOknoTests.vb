@@ -44,6 +44,7 @@ Public Class HlavniOknoTests
         NajitSouboryNEW("zkouska", Hlavni().DGV)
         Assert.Equal(koren, Hlavni().txtCesta.Text)
         Assert.Equal(3, Hlavni().DGV.Rows.Count)
+        Assert.Equal("Načteno 4 záznamů - 47 bytes", Hlavni().txtStav.Text)
         Hlavni().FBD1.SelectedPath = ""
         NajitSouboryNEW("zkouska", Hlavni().DGV)
         Assert.Equal(0, Hlavni().DGV.Rows.Count)
