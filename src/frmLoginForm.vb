@@ -166,7 +166,7 @@ L0:
     End Sub
 
     Private Sub frmLoginForm_Shown(sender As Object, e As EventArgs) Handles Me.Shown
-        Dim FTPVersion, localVersion As Integer
+        Dim FTPVersion, localVersion As Version
         Dim odpoved
         Dim vysledek As String = x_FTP.GetVersion
         If vysledek = "False" Then
@@ -180,8 +180,8 @@ L0:
             btReg.Enabled = False
             Exit Sub
         End If
-        localVersion = Replace(My.Application.Info.Version.ToString(), ".", "")
-        FTPVersion = Replace(vysledek, ".", "")
+        localVersion = My.Application.Info.Version
+        FTPVersion = New Version(vysledek)
 
         If FTPVersion > localVersion Then
             SplashScreen1.Close()
@@ -189,9 +189,9 @@ L0:
         End If
 
         If odpoved = vbOK Then
-            x_FTP.DowloadFolder("download/CaldarioTrezorSetup.exe", My.Computer.FileSystem.SpecialDirectories.Desktop & "\CaldarioTrezorSetup.exe", frmHlavniNew.PB1, "")
-            Process.Start(My.Computer.FileSystem.SpecialDirectories.Desktop & "\CaldarioTrezorSetup.exe")
-
+            If x_FTP.DowloadFolder("download/CaldarioTrezorSetup.exe", My.Computer.FileSystem.SpecialDirectories.Desktop & "\CaldarioTrezorSetup.exe", frmHlavniNew.PB1, "") Then
+                Process.Start(My.Computer.FileSystem.SpecialDirectories.Desktop & "\CaldarioTrezorSetup.exe")
+            End If
         End If
     End Sub
 End Class

@@ -390,7 +390,7 @@ Module x_FTP
             instream.Close()
         Catch ex As Exception
             MessageBox.Show(ex.Message)
-
+            Return False
         End Try
         Return True
 

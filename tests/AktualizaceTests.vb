@@ -24,6 +24,27 @@ Public Class AktualizaceTests
         okno.Close()
     End Sub
 
+    ' An older num.ver (0.99 against 1.0) asks nothing; a download that fails starts nothing.
+    <Fact>
+    Sub StarsiVerzeANezdareneStazeni()
+        Dim cil As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Desktop), "CaldarioTrezorSetup.exe")
+        NovyUcet(aktivni:=True)
+        NastavVerzi("0.99.0.0")
+        Odpovidej()
+        PrihlaseniTests.Prihlaseni().Close()
+        Assert.Empty(Dialogy)
+        IO.File.Delete(cil)
+        IO.Directory.CreateDirectory(cil)
+        NastavVerzi("1.0.0.1")
+        Odpovidej()
+        Dim okno = PrihlaseniTests.Prihlaseni()
+        NastavVerzi("1.0.0.0")
+        IO.Directory.Delete(cil)
+        Assert.Equal(2, Dialogy.Count)
+        Assert.Contains(cil, Dialogy(1))
+        okno.Close()
+    End Sub
+
     <Fact>
     Sub NedostupnyServerVypneTlacitka()
         Dim server As String = FTPserver
