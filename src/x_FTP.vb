@@ -36,6 +36,7 @@ Module x_FTP
     Private RDAA As Integer
 
     Function FTPGetAllFolders(ByVal cesta As String)
+        If FTPFOLDERS.Count = 0 Then RDAA = 0
         Try
             Dim buffer As String = ""
             Dim FolderA As String
@@ -54,12 +55,12 @@ Module x_FTP
 
                 End If
             Loop Until FolderA = ""
-            RDAA += 1
-            FTPGetAllFolders(FTPFOLDERS(RDAA))
-
             ResponseStream.Close()
             sr.Close()
             Response.Close()
+
+            RDAA += 1
+            FTPGetAllFolders(FTPFOLDERS(RDAA))
         Catch ex As Exception
 
         End Try

@@ -33,6 +33,10 @@ Public Class TrezorTests
         Assert.Equal("a.txtdeleted", radek.Cells(1).Value)
         Assert.Throws(Of Net.WebException)(Function() ftp.DownloadData(FTPserver & ID & "/Slozka/a.txtencrypt"))
         Assert.NotEmpty(ftp.DownloadData(FTPserver & ID & "/Slozka/b.txtencrypt"))
+        ' Listed again (after sending), the vault still shows the folders nested deeper.
+        FtpFolderCreate(FTPserver & ID & "/Slozka/Vnorena")
+        Hlavni().NactiTrezor()
+        Assert.Equal({ID & "/Slozka", ID & "/Slozka/Vnorena"}, Hlavni().lstTrezor.Items.Cast(Of String))
         Hlavni().Close()
     End Sub
 
