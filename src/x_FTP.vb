@@ -263,10 +263,7 @@ Module x_FTP
             Dim response As System.Net.WebResponse = ftp.GetResponse()
             response.Close()
         Catch e2 As WebException
-            Dim response2 As FtpWebResponse = DirectCast(e2.Response, FtpWebResponse)
-            If response2.StatusCode = FtpStatusCode.ActionNotTakenFileUnavailable Then
-                Return False
-            End If
+            Return False
         End Try
         Return True
     End Function
@@ -285,10 +282,7 @@ Module x_FTP
                 response.Close()
             End Using
         Catch e2 As WebException
-            Dim response2 As FtpWebResponse = DirectCast(e2.Response, FtpWebResponse)
-            If response2.StatusCode = FtpStatusCode.ActionNotTakenFileUnavailable Then
-                Return False
-            End If
+            Return False
         Catch ex As Exception
             Return False
         End Try

@@ -51,6 +51,14 @@ Public Class TrezorTests
         Hlavni().Close()
     End Sub
 
+    ' A folder that cannot be created or deleted on a server out of reach is reported as not done.
+    <Fact>
+    Sub SlozkaNaNedostupnemServeru()
+        Dim ID = Ucet()
+        Assert.False(FtpFolderCreate("ftp://127.0.0.1:1/usb1_1/" & ID & "/Nova"))
+        Assert.False(FtpFolderDelete("ftp://127.0.0.1:1/usb1_1/" & ID & "/Slozka"))
+    End Sub
+
     ' Password change: refusals as the code shows them; then the account file holds the new password.
     <Fact>
     Sub ZmeniHeslo()
