@@ -67,6 +67,7 @@ Module x_funkce
 
 
         Catch ex As Exception
+            MsgBox("Uložení hesla se nezdařilo", MsgBoxStyle.Critical)
         End Try
     End Sub
 

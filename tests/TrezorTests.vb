@@ -69,6 +69,12 @@ Public Class TrezorTests
             Hlavni().btZmenitHeslo.PerformClick()
             Assert.Single(Dialogy.Intersect({"Staré heslo není správně", "Nová hesla se neshodují", "Heslo obsahuje nepovolené znaky"}))
         Next
+        Dim server As String = FTPserver
+        FTPserver = "ftp://127.0.0.1:1/usb1_1/"
+        Odpovidej(Heslo, "nove-heslo", "nove-heslo")
+        Hlavni().btZmenitHeslo.PerformClick()
+        FTPserver = server
+        Assert.Contains("Uložení hesla se nezdařilo", Dialogy)
         Odpovidej(Heslo, "nove-heslo", "nove-heslo")
         Hlavni().btZmenitHeslo.PerformClick()
         Assert.Contains("Změna byla úspěšně uložena, program bude restartován", Dialogy)
