@@ -76,7 +76,7 @@ Partial Class frmLoginForm
         Me.txtHeslo.BackColor = System.Drawing.Color.Silver
         Me.txtHeslo.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.txtHeslo.Location = New System.Drawing.Point(13, 137)
-        Me.txtHeslo.Multiline = True
+        Me.txtHeslo.Multiline = False
         Me.txtHeslo.Name = "txtHeslo"
         Me.txtHeslo.PasswordChar = Global.Microsoft.VisualBasic.ChrW(42)
         Me.txtHeslo.Size = New System.Drawing.Size(182, 20)

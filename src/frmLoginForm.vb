@@ -97,7 +97,7 @@ L0:
 
         load_config()
         Dim MainFont As String = "Ubuntu-R.ttf"
-        myFonts.AddFontFile(MainFont)
+        myFonts.AddFontFile(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, MainFont))
         Dim MainF As New Font(myFonts.Families(0), 8, FontStyle.Regular)
 
         For Each Ctrl In Me.Controls

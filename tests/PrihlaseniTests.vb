@@ -9,6 +9,16 @@ Public Class PrihlaseniTests
         Return okno
     End Function
 
+    ' Jak pole s textem vypadá na obrazovce (heslo je skryté, když dvě různá vypadají stejně).
+    Private Shared Function Obraz(pole As TextBox, text As String) As String
+        pole.Text = text
+        Dim bitmapa As New Bitmap(pole.Width, pole.Height)
+        pole.DrawToBitmap(bitmapa, New Rectangle(0, 0, pole.Width, pole.Height))
+        Dim data As New IO.MemoryStream
+        bitmapa.Save(data, Imaging.ImageFormat.Png)
+        Return Convert.ToBase64String(data.ToArray())
+    End Function
+
     ' Sign in: an active account opens the main window with the user's name and remembers the email.
     <Fact>
     Sub AktivniUcetSePrihlasi()
@@ -16,6 +26,7 @@ Public Class PrihlaseniTests
         Odpovidej()
         Dim okno = Prihlaseni()
         Assert.Equal(Zelena, okno.SS1.BackColor)
+        Assert.Equal(Obraz(okno.txtHeslo, "aaaa"), Obraz(okno.txtHeslo, "bbbb"))
         okno.txtEmail.Text = Email
         okno.txtHeslo.Text = Heslo
         okno.btLog.PerformClick()
