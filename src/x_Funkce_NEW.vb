@@ -32,7 +32,10 @@ Module x_Funkce_NEW
             Dim FSZ = AllFilesSize(OFC(BRD))
             Dim SSZ As String = SizeReduktion(FSZ)
             Dim FFO As String() = Split(OFC(BRD), IO.Path.DirectorySeparatorChar)
+            ' A folder that cannot be read adds no row, so the lines below must not change the row before it.
+            Err.Clear()
             DaTGV.Rows.Add(FFO.Length - ColC, FFO(FFO.Length - 1), SSZ, OFDI.GetFiles.Length, 1)
+            If Err.Number <> 0 Then Continue For
             With DaTGV.Rows(DaTGV.Rows.Count - 1)
                 .Tag = OFC(BRD)
                 .Cells(3).Tag = FSZ
