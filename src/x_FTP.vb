@@ -7,8 +7,8 @@ Imports System.Security.Cryptography
 Imports System.Reflection
 
 Module x_FTP
-    Public FTPuser As String = "FTP_USER_PLACEHOLDER"
-    Public FTPpass As String = "FTP_PASSWORD_PLACEHOLDER"
+    Public FTPuser As String = My.Settings.FTPuser
+    Public FTPpass As String = My.Settings.FTPpass
     Public FTPserver As String = My.Settings.FTPserver
 
     Public LocalFile As String = ""

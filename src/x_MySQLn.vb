@@ -158,7 +158,7 @@ Module x_MySQLn
             mail.IsBodyHtml = True
 
             Dim smtp As New Net.Mail.SmtpClient
-            Dim NetCr As New Net.NetworkCredential("<smtp-user>", "<smtp-password>")
+            Dim NetCr As New Net.NetworkCredential(My.Settings.SMTPuser, My.Settings.SMTPpass)
             smtp.Credentials = NetCr
             ' Port 587 together with EnableSsl upgrades the connection through STARTTLS.
             smtp.Port = 587

@@ -68,6 +68,38 @@ Namespace My
             Get
                 Return CType(Me("SMTPserver"),String)
             End Get
+        End Property        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("FTP_USER_PLACEHOLDER")>  _
+        Public ReadOnly Property FTPuser() As String
+            Get
+                Return CType(Me("FTPuser"),String)
+            End Get
+        End Property        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("FTP_PASSWORD_PLACEHOLDER")>  _
+        Public ReadOnly Property FTPpass() As String
+            Get
+                Return CType(Me("FTPpass"),String)
+            End Get
+        End Property        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("<smtp-user>")>  _
+        Public ReadOnly Property SMTPuser() As String
+            Get
+                Return CType(Me("SMTPuser"),String)
+            End Get
+        End Property        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("<smtp-password>")>  _
+        Public ReadOnly Property SMTPpass() As String
+            Get
+                Return CType(Me("SMTPpass"),String)
+            End Get
         End Property
     End Class
 End Namespace
