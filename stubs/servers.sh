@@ -44,9 +44,9 @@ if ! bezi 587; then
     openssl req -x509 -newkey rsa:2048 -nodes -days 3650 -subj /CN=localhost \
       -addext subjectAltName=DNS:localhost,IP:127.0.0.1 -keyout "$data/smtp.key" -out "$data/smtp.crt" 2> /dev/null
     cp "$data/smtp.crt" /usr/local/share/ca-certificates/daldelin-smtp.crt
-    # The update drops a replaced certificate (same name, new key) from Mono's BTLS store: added again.
+    # The update drops a replaced certificate (same name, new key) from Mono's BTLS store: a second sync adds it.
     update-ca-certificates > /dev/null
-    cert-sync "$data/smtp.crt" > /dev/null
+    cert-sync /etc/ssl/certs/ca-certificates.crt > /dev/null
   fi
   # Mono's SmtpClient speaks TLS 1.0 with SHA-1 signatures, which OpenSSL's defaults refuse; the
   # server takes SendMail's credentials and no others.
