@@ -281,8 +281,6 @@ Module x_FTP
             Using response As FtpWebResponse = DirectCast(ftp.GetResponse(), FtpWebResponse)
                 response.Close()
             End Using
-        Catch e2 As WebException
-            Return False
         Catch ex As Exception
             Return False
         End Try
