@@ -68,7 +68,8 @@ Namespace My
             Get
                 Return CType(Me("SMTPserver"),String)
             End Get
-        End Property        
+        End Property
+        
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.Configuration.DefaultSettingValueAttribute("FTP_USER_PLACEHOLDER")>  _
@@ -76,7 +77,8 @@ Namespace My
             Get
                 Return CType(Me("FTPuser"),String)
             End Get
-        End Property        
+        End Property
+        
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.Configuration.DefaultSettingValueAttribute("FTP_PASSWORD_PLACEHOLDER")>  _
@@ -84,7 +86,8 @@ Namespace My
             Get
                 Return CType(Me("FTPpass"),String)
             End Get
-        End Property        
+        End Property
+        
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.Configuration.DefaultSettingValueAttribute("<smtp-user>")>  _
@@ -92,7 +95,8 @@ Namespace My
             Get
                 Return CType(Me("SMTPuser"),String)
             End Get
-        End Property        
+        End Property
+        
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.Configuration.DefaultSettingValueAttribute("<smtp-password>")>  _
