@@ -1,5 +1,7 @@
 Public Class AktualizaceTests
     Inherits TestNaServerech
+    ' Kam kontrola verze stáhne instalátor.
+    Private ReadOnly cil As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Desktop), "CaldarioTrezorSetup.exe")
 
     Private Sub NastavVerzi(verze As String)
         Dim soubor As String = IO.Path.GetTempFileName()
@@ -10,7 +12,6 @@ Public Class AktualizaceTests
     ' Update check: a newer num.ver asks, and OK downloads the installer into the Desktop folder with progress.
     <Fact>
     Sub NovejsiVerzeStahneInstalator()
-        Dim cil As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Desktop), "CaldarioTrezorSetup.exe")
         IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(cil))
         IO.File.Delete(cil)
         NovyUcet(aktivni:=True)
@@ -27,7 +28,6 @@ Public Class AktualizaceTests
     ' An older num.ver (0.99 against 1.0) asks nothing; a download that fails starts nothing.
     <Fact>
     Sub StarsiVerzeANezdareneStazeni()
-        Dim cil As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Desktop), "CaldarioTrezorSetup.exe")
         NovyUcet(aktivni:=True)
         NastavVerzi("0.99.0.0")
         Odpovidej()
@@ -48,7 +48,7 @@ Public Class AktualizaceTests
     <Fact>
     Sub NedostupnyServerVypneTlacitka()
         Dim server As String = FTPserver
-        FTPserver = "ftp://127.0.0.1:1/usb1_1/"
+        FTPserver = NedostupnyServer
         Odpovidej()
         Dim okno = PrihlaseniTests.Prihlaseni()
         FTPserver = server

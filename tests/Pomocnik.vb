@@ -4,6 +4,8 @@
 Module Pomocnik
     Public Const Email As String = "jan@trezor.test"
     Public Const Heslo As String = "tajne-heslo"
+    ' FTP server, na kterém nic neposlouchá.
+    Public Const NedostupnyServer As String = "ftp://127.0.0.1:1/usb1_1/"
     Public Dialogy As New List(Of String)
     Private Odpovedi As New Queue(Of String)
     Private Casovac As Timer

@@ -55,8 +55,8 @@ Public Class TrezorTests
     <Fact>
     Sub SlozkaNaNedostupnemServeru()
         Dim ID = Ucet()
-        Assert.False(FtpFolderCreate("ftp://127.0.0.1:1/usb1_1/" & ID & "/Nova"))
-        Assert.False(FtpFolderDelete("ftp://127.0.0.1:1/usb1_1/" & ID & "/Slozka"))
+        Assert.False(FtpFolderCreate(NedostupnyServer & ID & "/Nova"))
+        Assert.False(FtpFolderDelete(NedostupnyServer & ID & "/Slozka"))
     End Sub
 
     ' Password change: refusals as the code shows them; then the account file holds the new password.
@@ -70,7 +70,7 @@ Public Class TrezorTests
             Assert.Single(Dialogy.Intersect({"Staré heslo není správně", "Nová hesla se neshodují", "Heslo obsahuje nepovolené znaky"}))
         Next
         Dim server As String = FTPserver
-        FTPserver = "ftp://127.0.0.1:1/usb1_1/"
+        FTPserver = NedostupnyServer
         Odpovidej(Heslo, "nove-heslo", "nove-heslo")
         Hlavni().btZmenitHeslo.PerformClick()
         FTPserver = server
