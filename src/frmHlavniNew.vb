@@ -73,7 +73,7 @@ Public Class frmHlavniNew
     Private Sub btSmazatSoubor_Click(sender As Object, e As EventArgs) Handles btSmazatSoubor.Click
         If DGV2.CurrentRow Is Nothing Then Exit Sub
         If MsgBox("Opravdu smazat soubor " & DGV2.CurrentRow.Cells(1).Value & "?", vbOKCancel + vbQuestion) = vbOK Then
-            FTpFileDelete(DGV2.CurrentRow.Tag, DGV2.CurrentRow.Index)
+            FtpFileDelete(DGV2.CurrentRow.Tag, DGV2.CurrentRow.Index)
         End If
     End Sub
 

@@ -189,7 +189,7 @@ L0:
         End If
 
         If odpoved = vbOK Then
-            If x_FTP.DowloadFolder("download/CaldarioTrezorSetup.exe", My.Computer.FileSystem.SpecialDirectories.Desktop & "\CaldarioTrezorSetup.exe", frmHlavniNew.PB1, "") Then
+            If x_FTP.DownloadFile("download/CaldarioTrezorSetup.exe", My.Computer.FileSystem.SpecialDirectories.Desktop & "\CaldarioTrezorSetup.exe", frmHlavniNew.PB1, "") Then
                 Process.Start(My.Computer.FileSystem.SpecialDirectories.Desktop & "\CaldarioTrezorSetup.exe")
             End If
         End If

@@ -33,10 +33,10 @@ Module x_FTP
 
 
     Public FTPFOLDERS As New Collection
-    Private RDAA As Integer
+    Private IndexSlozky As Integer
 
     Function FTPGetAllFolders(ByVal cesta As String)
-        If FTPFOLDERS.Count = 0 Then RDAA = 0
+        If FTPFOLDERS.Count = 0 Then IndexSlozky = 0
         Try
             Dim buffer As String = ""
             Dim FolderA As String
@@ -59,8 +59,8 @@ Module x_FTP
             sr.Close()
             Response.Close()
 
-            RDAA += 1
-            FTPGetAllFolders(FTPFOLDERS(RDAA))
+            IndexSlozky += 1
+            FTPGetAllFolders(FTPFOLDERS(IndexSlozky))
         Catch ex As Exception
 
         End Try
@@ -202,7 +202,7 @@ Module x_FTP
 #End Region
 
 #Region "mazání souboru"
-    Function FTpFileDelete(ByVal file_name As String, ByVal id As Integer) As Boolean
+    Function FtpFileDelete(ByVal file_name As String, ByVal id As Integer) As Boolean
         Dim ftp As FtpWebRequest = DirectCast(WebRequest.Create(FTPserver & file_name), FtpWebRequest)
         ' Konfigurace FTP
         ftp.Credentials = New NetworkCredential(FTPuser, FTPpass)
@@ -341,30 +341,30 @@ Module x_FTP
     End Function
 #End Region
 
-    Function DowloadFolder(ByVal ODkuD As String, ByVal KAM As String, ByVal Progres As Control, Popis As String) As Boolean
+    Function DownloadFile(ByVal Odkud As String, ByVal KAM As String, ByVal Progres As Control, Popis As String) As Boolean
         Dim buffer(1023) As Byte
         Dim bytesRead As Integer
-        Dim cesta As String = ODkuD
+        Dim cesta As String = Odkud
         Dim ProgresMy As EasyProgressBar.EasyProgressBar
         ProgresMy = Progres
 
         Dim outstream As Stream
-        Dim reLoaderB As Integer
-        Dim Request1 As System.Net.FtpWebRequest = DirectCast(System.Net.WebRequest.Create(FTPserver & ODkuD), System.Net.FtpWebRequest)
+        Dim stazeno As Integer
+        Dim Request1 As System.Net.FtpWebRequest = DirectCast(System.Net.WebRequest.Create(FTPserver & Odkud), System.Net.FtpWebRequest)
         Request1.Credentials = New System.Net.NetworkCredential(FTPuser, FTPpass)
         Request1.Method = System.Net.WebRequestMethods.Ftp.GetFileSize
-        Dim ResponseAAA As FtpWebResponse = DirectCast(Request1.GetResponse, FtpWebResponse)
-        Dim lengthF As Long = ResponseAAA.ContentLength
-        ResponseAAA.Close()
+        Dim Response1 As FtpWebResponse = DirectCast(Request1.GetResponse, FtpWebResponse)
+        Dim lengthF As Long = Response1.ContentLength
+        Response1.Close()
         ProgresMy.Maximum = CInt(lengthF)
         Try
 
             ' Request download from ftp
-            Dim cloudDtoB As FtpWebRequest = DirectCast(WebRequest.Create(FTPserver & ODkuD), FtpWebRequest)
-            cloudDtoB.Credentials = New NetworkCredential(FTPuser, FTPpass)
-            cloudDtoB.Method = WebRequestMethods.Ftp.DownloadFile
-            Dim instream As Stream = cloudDtoB.GetResponse.GetResponseStream
-            Dim length As Integer = CInt(cloudDtoB.GetResponse.ContentLength)
+            Dim Request2 As FtpWebRequest = DirectCast(WebRequest.Create(FTPserver & Odkud), FtpWebRequest)
+            Request2.Credentials = New NetworkCredential(FTPuser, FTPpass)
+            Request2.Method = WebRequestMethods.Ftp.DownloadFile
+            Dim instream As Stream = Request2.GetResponse.GetResponseStream
+            Dim length As Integer = CInt(Request2.GetResponse.ContentLength)
             outstream = File.Create(KAM)
             ' Read the file into the buffer and write it into the output stream
             bytesRead = 1
@@ -372,8 +372,8 @@ Module x_FTP
                 bytesRead = instream.Read(buffer, 0, 1024)
                 If bytesRead > 0 Then
                     outstream.Write(buffer, 0, bytesRead)
-                    reLoaderB += bytesRead
-                    ProgresMy.Value = reLoaderB
+                    stazeno += bytesRead
+                    ProgresMy.Value = stazeno
 
                     frmHlavniNew.Label4.Text = Popis
                     Application.DoEvents()

@@ -15,7 +15,7 @@ cp "$data/instalator/Instalator.exe" "$ftp/download/CaldarioTrezorSetup.exe"
 
 bezi() { (exec 3<>"/dev/tcp/127.0.0.1/$1") 2>/dev/null; }
 if ! bezi 2121; then
-  # pyftpdlib refuses SIZE in ASCII mode, FtpWebRequest asks it so (DowloadFolder): here it answers.
+  # pyftpdlib refuses SIZE in ASCII mode, FtpWebRequest asks it so (DownloadFile): here it answers.
   nohup /usr/bin/python3 -c 'if True:
     import pyftpdlib.__main__ as m
     class Handler(m.FTPHandler):
