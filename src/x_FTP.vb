@@ -38,7 +38,6 @@ Module x_FTP
     Function FTPGetAllFolders(ByVal cesta As String)
         If FTPFOLDERS.Count = 0 Then IndexSlozky = 0
         Try
-            Dim buffer As String = ""
             Dim FolderA As String
             Dim FTP_CON As System.Net.FtpWebRequest = DirectCast(System.Net.WebRequest.Create(FTPserver & cesta), System.Net.FtpWebRequest)
             FTP_CON.Method = System.Net.WebRequestMethods.Ftp.ListDirectory
@@ -115,7 +114,7 @@ Module x_FTP
                     Case "Prijmeni"
                         c_prijmeni = FromA(1)
                     Case "tarif"
-                        c_tarif = (FromA(1))
+                        c_tarif = FromA(1)
                     Case "email"
                         c_email = FromA(1)
                     Case "pas1"
@@ -169,9 +168,7 @@ Module x_FTP
         Dim ftp As FtpWebRequest = DirectCast(WebRequest.Create(FTPserver & "\" & Slozka), FtpWebRequest)
 
         Dim FileList() As String
-        Dim NameFolder As String
         Dim buf As Integer
-        Dim Control As Boolean = False
         Dim response As FtpWebResponse
         Dim stream As IO.Stream
         Dim reader As IO.StreamReader
@@ -209,7 +206,7 @@ Module x_FTP
         ftp.Method = WebRequestMethods.Ftp.DeleteFile
 
         Try
-            Dim response As WebResponse = DirectCast(ftp.GetResponse(), WebResponse)
+            Dim response As WebResponse = ftp.GetResponse()
             response.Close()
             frmHlavniNew.DGV2.Rows(id).Cells(0).Value = My.Resources.delete
             frmHlavniNew.DGV2.Rows(id).Cells(1).Value = Replace(frmHlavniNew.DGV2.Rows(id).Cells(1).Value, "encrypt", "deleted")
@@ -313,17 +310,11 @@ Module x_FTP
             ' Stream to which the file to be upload is written
             Dim strm As System.IO.Stream = Request.GetRequestStream()
             Dim contentLen As Integer = fs.Read(buff, 0, buffLength)
-            Dim total As Integer = 0
 
             Do While (contentLen <> 0)
                 strm.Write(buff, 0, contentLen)
                 contentLen = fs.Read(buff, 0, buffLength)
-
-                total = (total + contentLen)
             Loop
-            Try
-            Catch ex As Exception
-            End Try
 
             ' Close the file stream and the Request Stream
 
@@ -344,7 +335,6 @@ Module x_FTP
     Function DownloadFile(ByVal Odkud As String, ByVal KAM As String, ByVal Progres As Control, Popis As String) As Boolean
         Dim buffer(1023) As Byte
         Dim bytesRead As Integer
-        Dim cesta As String = Odkud
         Dim ProgresMy As EasyProgressBar.EasyProgressBar
         ProgresMy = Progres
 

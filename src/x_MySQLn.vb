@@ -17,7 +17,6 @@ Module x_MySQLn
         '--------------------------------------------
         '10.2.2011 - Functional version
         '*************************************************************************************/
-        Dim sMessage As String = ""
         Dim dTable As DataTable = New DataTable
         Dim adapter = New MySqlDataAdapter()
         conn = New MySqlConnection
@@ -57,7 +56,6 @@ Module x_MySQLn
         '--------------------------------------------
         '10.2.2011 - Functional version
         '*************************************************************************************/
-        Dim sMessage As String = ""
         Dim iAffected As Integer = 0
         conn = New MySqlConnection
 
@@ -97,8 +95,6 @@ Module x_MySQLn
         '29.4.2011 - Functional version
         '*************************************************************************************/
 
-        Dim sMessage As String = ""
-        Dim result As SqlClient.SqlDataReader = Nothing
         Dim dset As DataSet = New DataSet
         Dim adapter = New MySqlDataAdapter()
         conn = New MySqlConnection
