@@ -19,9 +19,9 @@ Module x_funkce
     End Function
 
     Public Function SizeReduktion(ByVal velikost As Long) As String
-        Dim X As Long = 1073741824
-        If velikost > X Then
-            Return Math.Round(velikost / 1073741824, 2) & " GB"
+        Dim GB As Long = 1073741824
+        If velikost > GB Then
+            Return Math.Round(velikost / GB, 2) & " GB"
         ElseIf velikost > 1048576 Then
             Return Math.Round(velikost / 1048576, 2) & " MB"
         ElseIf velikost > 1024 Then
