@@ -12,21 +12,21 @@ Public Class frmLoginForm
     Dim ms_x%, ms_y%, ms_a, ms_b
     Dim ms_r As Boolean = False
 
-    Private Sub Panel1_MouseDown(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles SS1.MouseDown
+    Private Sub SS1_MouseDown(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles SS1.MouseDown
         ms_x = Cursor.Position.X : ms_y = Cursor.Position.Y
         ms_r = True : ms_a = e.Location.X : ms_b = e.Location.Y
     End Sub
 
-    Private Sub Panel1_MouseLeave(sender As Object, e As System.EventArgs) Handles SS1.MouseLeave
+    Private Sub SS1_MouseLeave(sender As Object, e As System.EventArgs) Handles SS1.MouseLeave
         ms_r = False
     End Sub
 
-    Private Sub Panel1_MouseMove(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseMove, SS1.MouseMove
+    Private Sub SS1_MouseMove(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseMove, SS1.MouseMove
         If ms_r = False Then Return
         Me.Left = ms_x - ms_a : Me.Top = ms_y - ms_b : ms_x = Cursor.Position.X : ms_y = Cursor.Position.Y : ms_r = True
     End Sub
 
-    Private Sub Panel1_MouseUp(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles SS1.MouseUp
+    Private Sub SS1_MouseUp(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles SS1.MouseUp
         ms_r = False
     End Sub
 
@@ -63,8 +63,8 @@ Public Class frmLoginForm
         If heslo = True Then
             SaveSetting("Caldario", "Trezor", "email", txtEmail.Text)
 
-            For Each buttonsomething In frmHlavniNew.Controls
-                buttonsomething.enabled = True
+            For Each prvek In frmHlavniNew.Controls
+                prvek.enabled = True
             Next
             frmHlavniNew.txtUzivatel.Text = x_FTP.c_jmeno & " " & x_FTP.c_prijmeni
             frmHlavniNew.Show()
@@ -74,7 +74,7 @@ Public Class frmLoginForm
 L0:
         MsgBox("Neočekávaná chyba Err101", vbCritical)
     End Sub
-    Private Sub Button3_Click(sender As Object, e As EventArgs) Handles btReg.Click
+    Private Sub btReg_Click(sender As Object, e As EventArgs) Handles btReg.Click
         Me.Hide()
         frmHlavniNew.Hide()
         frmRegForm.ShowDialog()
@@ -134,7 +134,7 @@ L0:
 
     End Sub
 
-    Private Sub Button4_Click(sender As Object, e As EventArgs) Handles btObnova.Click
+    Private Sub btObnova_Click(sender As Object, e As EventArgs) Handles btObnova.Click
         Dim oznaceniSmlouvy As String
         oznaceniSmlouvy = InputBox("Zadejte ID uživatele pro obnovu, který jste obdrželi od tech. podpory")
         If oznaceniSmlouvy = "" Then

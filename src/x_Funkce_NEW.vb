@@ -3,7 +3,7 @@ Module x_Funkce_NEW
     Public InfoTxt2 As String = ""
     Public PrvniFullFolder As Boolean = True
     Public diradd As New Collection
-    Sub NajitSouboryNEW(OdKoho As String, DaTGV As DataGridView)
+    Sub NajitSouboryNEW(OdKoho As String, DGV As DataGridView)
         On Error Resume Next
         Dim BR As Long
         Dim AllRows As Integer
@@ -12,7 +12,7 @@ Module x_Funkce_NEW
         BR = 0
         AllRows = 0
         PrvniFullFolder = True
-        DaTGV.Rows.Clear()
+        DGV.Rows.Clear()
         frmHlavniNew.txtStav.Text = "nahrávám"
         ' Only the "btnNajitN" caller opens the dialog. Other callers, including the retry below,
         ' reuse FBD1.SelectedPath as it stands.
@@ -26,7 +26,7 @@ Module x_Funkce_NEW
         ' C:\Data\A\B (4) gets depth 2 and a direct child gets 1.
         Dim ColC As Integer = Split(SelFol.SelectedPath, IO.Path.DirectorySeparatorChar).Count
 
-        DaTGV.Tag = OFC(1)
+        DGV.Tag = OFC(1)
         For BRD = 2 To OFC.Length - 1
             Dim OFDI As New IO.DirectoryInfo(OFC(BRD))
             Dim FSZ = AllFilesSize(OFC(BRD))
@@ -34,9 +34,9 @@ Module x_Funkce_NEW
             Dim FFO As String() = Split(OFC(BRD), IO.Path.DirectorySeparatorChar)
             ' A folder that cannot be read adds no row, so the lines below must not change the row before it.
             Err.Clear()
-            DaTGV.Rows.Add(FFO.Length - ColC, FFO(FFO.Length - 1), SSZ, OFDI.GetFiles.Length, 1)
+            DGV.Rows.Add(FFO.Length - ColC, FFO(FFO.Length - 1), SSZ, OFDI.GetFiles.Length, 1)
             If Err.Number <> 0 Then Continue For
-            With DaTGV.Rows(DaTGV.Rows.Count - 1)
+            With DGV.Rows(DGV.Rows.Count - 1)
                 .Tag = OFC(BRD)
                 .Cells(3).Tag = FSZ
                 ' Only depth-1 rows add to the total, because each row's size already includes
@@ -66,13 +66,13 @@ Module x_Funkce_NEW
         End With
 
         'Nenalezena žádná složka
-        If DaTGV.Rows.Count = 0 And InStr(SelFol.SelectedPath, IO.Path.DirectorySeparatorChar) > 0 Then
+        If DGV.Rows.Count = 0 And InStr(SelFol.SelectedPath, IO.Path.DirectorySeparatorChar) > 0 Then
             'pokud je v cestě lomítko, strpít od něj a pokračovat dál procházení
-            Dim adrexp As String() = Split(DaTGV.Tag, IO.Path.DirectorySeparatorChar)
+            Dim adrexp As String() = Split(DGV.Tag, IO.Path.DirectorySeparatorChar)
             ' With no subfolders, the last path segment is cut off and the search reruns one level
             ' up without showing the dialog, while the searched path still holds a separator.
-            frmHlavniNew.FBD1.SelectedPath = Replace(DaTGV.Tag, IO.Path.DirectorySeparatorChar & adrexp(adrexp.Count - 1), "", 1, -1)
-            NajitSouboryNEW("AA", DaTGV)
+            frmHlavniNew.FBD1.SelectedPath = Replace(DGV.Tag, IO.Path.DirectorySeparatorChar & adrexp(adrexp.Count - 1), "", 1, -1)
+            NajitSouboryNEW("AA", DGV)
             Exit Sub
         End If
 
