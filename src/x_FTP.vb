@@ -354,7 +354,6 @@ Module x_FTP
             Request2.Credentials = New NetworkCredential(FTPuser, FTPpass)
             Request2.Method = WebRequestMethods.Ftp.DownloadFile
             Dim instream As Stream = Request2.GetResponse.GetResponseStream
-            Dim length As Integer = CInt(Request2.GetResponse.ContentLength)
             outstream = File.Create(KAM)
             ' Read the file into the buffer and write it into the output stream
             bytesRead = 1
