@@ -168,7 +168,7 @@ Module x_FTP
         Dim ftp As FtpWebRequest = DirectCast(WebRequest.Create(FTPserver & "\" & Slozka), FtpWebRequest)
 
         Dim FileList() As String
-        Dim buf As Integer
+        Dim i As Integer
         Dim response As FtpWebResponse
         Dim stream As IO.Stream
         Dim reader As IO.StreamReader
@@ -184,8 +184,8 @@ Module x_FTP
         reader = New IO.StreamReader(stream)
         data = reader.ReadToEnd.Split(New Char() {Chr(13), Chr(10)}, StringSplitOptions.RemoveEmptyEntries) ' Pole všech položek v adresáři
         ' Postupné přidávání jednotlivých položek do kolekce pro potřebu návratové datové hodnoty metody
-        For buf = 0 To UBound(data)
-            FileList = Split(data(buf), " ")
+        For i = 0 To UBound(data)
+            FileList = Split(data(i), " ")
             FolderCollection.Add(FileList(UBound(FileList)))
         Next
 
