@@ -358,7 +358,7 @@ Module x_FTP
             ' Read the file into the buffer and write it into the output stream
             bytesRead = 1
             While bytesRead >= 1
-                bytesRead = instream.Read(buffer, 0, 1024)
+                bytesRead = instream.Read(buffer, 0, buffer.Length)
                 If bytesRead > 0 Then
                     outstream.Write(buffer, 0, bytesRead)
                     stazeno += bytesRead
